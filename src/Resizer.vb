@@ -58,7 +58,9 @@ Public Class Resizer
                     ' Each column is set to 30% of the grid width, whatever the column count. A
                     ' 500 px grid gives 150 px columns.
                     DataGridView.Columns(j).Width = DataGridView.Width * 0.3
-                    DataGridView.Columns(j).DefaultCellStyle.Font = New Font(DataGridView.Columns(j).DefaultCellStyle.Font.Name, NewFontSize)
+                    ' The cell font follows what the column shows. Mono's column InheritedStyle leaves
+                    ' out the grid's default font, which a column with no font of its own shows.
+                    DataGridView.Columns(j).DefaultCellStyle.Font = New Font(If(DataGridView.Columns(j).InheritedStyle.Font, DataGridView.DefaultCellStyle.Font).Name, NewFontSize)
                     If DataGridView.Columns(j).HeaderCell.Style.Font Is Nothing Then
                         ' A header with no font of its own gets a fixed 8 pt font that is not
                         ' scaled.
