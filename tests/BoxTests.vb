@@ -212,7 +212,6 @@ Public Class BoxTests
         Assert.Equal("Title", confirmation)
     End Sub
 
-    ''' <summary>"" stands for the form itself.</summary>
     <Theory>
     <InlineData("msg")>
     <InlineData("input")>
@@ -220,6 +219,7 @@ Public Class BoxTests
         Dim box As Form = NewBox(kind)
         Dim moves As New List(Of Point)
         Open(box, Sub()
+                      ' "" stands for the form itself.
                       For Each name As String In {"", "lblTitle", "panelBorder", "panelBottom"}
                           Dim handle As Control = If(name = "", box, box.Controls.Find(name, True)(0))
                           Dim start As Point = box.Location
