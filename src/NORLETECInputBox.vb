@@ -79,8 +79,8 @@ Public Class NORLETECInputBox
         ' Default Input box value
 
         If DefaultValue IsNot "" Then
-            ' Without a default, the box keeps the designer text "Type input here...", which is
-            ' returned as the answer if the user accepts it unchanged.
+            ' Without a default, the box keeps the designer prompt "Type input here...", which is
+            ' not returned as an answer.
             txtInput.Text = DefaultValue
         End If
 
@@ -166,15 +166,19 @@ Public Class NORLETECInputBox
         End If
         ' ShowDialog blocks until a button or Enter calls Hide, which ends the modal loop and
         ' returns here with the controls still readable.
+        ' Closing the box without a button counts as Cancel.
+        ButtonResponse = CInt(DialogResult.Cancel)
         Me.ShowDialog()
 
         ' ButtonResponse holds the Tag of the button pressed as an integer: OK is 1 and Cancel is
         ' 2. Only a value of 2 returns the "[CANCELED]" marker, so Enter and Button1 always return
-        ' the typed text.
+        ' the typed text, or "" for the untouched prompt.
         Dim Answer As String
         ' DialogResult.Cancel
         If ButtonResponse = 2 Then
             Answer = "[CANCELED]"
+        ElseIf DefaultValue = "" AndAlso txtInput.Text = "Type input here..." Then
+            Answer = ""
         Else
             ' The input is read before Close so the answer does not depend on the form's state
             ' after closing.

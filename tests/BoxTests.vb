@@ -132,11 +132,11 @@ Public Class BoxTests
         Assert.Equal("Ann", result)
     End Sub
 
-    ''' <summary>A box left open is hidden with no button pressed, which returns the input line as it is.</summary>
+    ''' <summary>A box left open is hidden with no button pressed, which counts as Cancel. OK on the untouched prompt returns "".</summary>
     <Theory>
-    <InlineData("Button1", True, "Type input here...")>
+    <InlineData("Button1", True, "")>
     <InlineData("Button2", True, "[CANCELED]")>
-    <InlineData("Button2", False, "Type input here...")>
+    <InlineData("Button2", False, "[CANCELED]")>
     Public Sub InputBoxButtons(button As String, showCancel As Boolean, expected As String)
         Dim box As New NORLETECInputBox()
         Dim visible As Boolean
