@@ -276,8 +276,9 @@ Public Class NORLETECMsgBox
     Private Sub NORLETECMsgBox_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             ' Escape and C cancel only in the layouts that have a Cancel button. YesNo, OkOnly
-            ' and AbortRetryIgnore ignore them.
+            ' and AbortRetryIgnore ignore them. Ctrl+C is left to the message's copy.
             Case Keys.Escape, Keys.C
+                If e.Control Then Exit Sub
                 If CurrType = MsgBoxStyle.YesNoCancel Then
                     Button3.PerformClick()
                     Exit Sub

@@ -99,6 +99,7 @@ Public Class BoxTests
     <InlineData(MsgBoxStyle.OkCancel, Keys.Escape, "txtMessage", 2)>
     <InlineData(MsgBoxStyle.YesNo, Keys.C, "txtMessage", 0)>
     <InlineData(MsgBoxStyle.AbortRetryIgnore, Keys.C, "txtMessage", 0)>
+    <InlineData(MsgBoxStyle.YesNoCancel, Keys.C Or Keys.Control, "txtMessage", 0)>
     <InlineData(MsgBoxStyle.YesNoCancel, Keys.Y, "txtMessage", 6)>
     <InlineData(MsgBoxStyle.YesNo, Keys.N, "txtMessage", 7)>
     <InlineData(MsgBoxStyle.OkOnly, Keys.Y, "txtMessage", 0)>
