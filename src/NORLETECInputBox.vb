@@ -211,7 +211,7 @@ Public Class NORLETECInputBox
 
     Private Sub pbCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pbCopy.Click
         ' --- Copy contents of message to the clipboard
-        Clipboard.SetText(txtMessage.Text)
+        Clipboard.SetDataObject(txtMessage.Text, True)
         MsgBox("Message copied into Windows Clipboard.", MsgBoxStyle.OkOnly, lblTitle.Text)
     End Sub
 

@@ -256,8 +256,8 @@ Public Class NORLETECMsgBox
     End Sub
 
     Private Sub pbCopy_Click(sender As Object, e As EventArgs) Handles pbCopy.Click
-        ' Clipboard.SetText throws on an empty string, so this needs a non-empty message.
-        System.Windows.Forms.Clipboard.SetText(txtMessage.Text)
+        ' SetDataObject, unlike SetText, also takes an empty message. True keeps it after exit.
+        System.Windows.Forms.Clipboard.SetDataObject(txtMessage.Text, True)
         MsgBox("Message copied into Windows Clipboard.", , lblTitle.Text)
     End Sub
 

@@ -26,22 +26,25 @@ Public Class BoxTests
 
     ''' <summary>
     ''' Runs display (a Display call on box) with answer run from the box's Shown event. A box that
-    ''' answer leaves open is hidden, which ends Display as a click would.
+    ''' answer leaves open, or throws in, is hidden, which ends Display as a click would.
     ''' </summary>
     Private Shared Function Open(box As Form, answer As Action, display As Func(Of Object)) As Object
         AddHandler box.Shown, Sub()
-                                  answer()
-                                  If box.Visible Then box.Hide()
+                                  Try
+                                      answer()
+                                  Finally
+                                      If box.Visible Then box.Hide()
+                                  End Try
                               End Sub
         Return display()
     End Function
 
     ''' <summary>Opens either box with the message "message" and the title "Title".</summary>
-    Private Shared Function Open(box As Form, answer As Action, Optional image As Image = Nothing, Optional font As Font = Nothing) As Object
+    Private Shared Function Open(box As Form, answer As Action, Optional image As Image = Nothing, Optional font As Font = Nothing, Optional message As String = "message") As Object
         If TypeOf box Is NORLETECMsgBox Then
-            Return Open(box, answer, Function() CType(box, NORLETECMsgBox).Display("message", MsgBoxStyle.OkOnly, "Title", "", "OK", "", image, font))
+            Return Open(box, answer, Function() CType(box, NORLETECMsgBox).Display(message, MsgBoxStyle.OkOnly, "Title", "", "OK", "", image, font))
         End If
-        Return Open(box, answer, Function() CType(box, NORLETECInputBox).Display("message", "Title", "OK", "", image, font))
+        Return Open(box, answer, Function() CType(box, NORLETECInputBox).Display(message, "Title", "OK", "", image, font))
     End Function
 
     Private Shared Function NewBox(kind As String) As Form
@@ -192,24 +195,27 @@ Public Class BoxTests
     End Function
 
     <Theory>
-    <InlineData("msg")>
-    <InlineData("input")>
-    Public Sub TheCopyIconPutsTheMessageOnTheClipboardAndConfirms(kind As String)
+    <InlineData("msg", "message")>
+    <InlineData("input", "message")>
+    <InlineData("input", "")>
+    Public Sub TheCopyIconPutsTheMessageOnTheClipboardAndConfirms(kind As String, message As String)
         Dim box As Form = NewBox(kind)
         Dim confirmation As String = ""
-        ' The confirming MsgBox is modal: a timer reads and closes it.
-        Dim timer As New Timer() With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f IsNot box Then confirmation = f.Text : f.Close() : timer.Stop() : Exit For
-                                   Next
-                               End Sub
-        Clipboard.SetText("before")
-        Open(box, Sub()
-                      timer.Start()
-                      Raise(Find(Of PictureBox)(box, "pbCopy"), "OnClick", EventArgs.Empty)
-                  End Sub)
-        Assert.Equal("message", Clipboard.GetText())
+        ' The confirming MsgBox is modal: a timer reads and closes it. A box that an earlier
+        ' failure left open is hidden, so it is passed over.
+        Using timer As New Timer() With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms
+                                           If f IsNot box AndAlso f.Visible Then confirmation = f.Text : f.Close() : timer.Stop() : Exit For
+                                       Next
+                                   End Sub
+            Clipboard.SetText("before")
+            Open(box, Sub()
+                          timer.Start()
+                          Raise(Find(Of PictureBox)(box, "pbCopy"), "OnClick", EventArgs.Empty)
+                      End Sub, message:=message)
+        End Using
+        Assert.Equal(message, Clipboard.GetText())
         Assert.Equal("Title", confirmation)
     End Sub
 
