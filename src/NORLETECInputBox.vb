@@ -22,7 +22,7 @@ Public Class NORLETECInputBox
     ''' Shared, so one SetCompany call brands every dialog shown later. A value outside CompanyList
     ''' matches no case and keeps the designer colours, which are the NORLETEC ones.
     ''' </summary>
-    Friend Shared WhichCompany As Integer = 1
+    Friend Shared WhichCompany As Integer = CInt(CompanyList.NORLETEC)
 
     Public Shared Sub SetCompany(ByVal Company As CompanyList)
         WhichCompany = CInt(Company)
@@ -174,8 +174,7 @@ Public Class NORLETECInputBox
         ' 2. Only a value of 2 returns the "[CANCELED]" marker, so Enter and Button1 always return
         ' the typed text, or "" for the untouched prompt.
         Dim Answer As String
-        ' DialogResult.Cancel
-        If ButtonResponse = 2 Then
+        If ButtonResponse = CInt(DialogResult.Cancel) Then
             Answer = "[CANCELED]"
         ElseIf DefaultValue = "" AndAlso txtInput.Text = "Type input here..." Then
             Answer = ""
@@ -220,8 +219,8 @@ Public Class NORLETECInputBox
     End Sub
 
     Private Sub txtInput_KeyDown(sender As Object, e As KeyEventArgs) Handles txtInput.KeyDown
-        ' Key code 13 is Enter, which acts exactly like Button1 (OK).
-        If e.KeyCode = 13 Then
+        ' Enter acts exactly like Button1 (OK).
+        If e.KeyCode = Keys.Enter Then
             ButtonResponse = CInt(Button1.Tag)
             Me.Hide()
         End If
