@@ -1,6 +1,5 @@
 Option Explicit On
 Option Strict On
-Imports System.Runtime.InteropServices
 
 
 ''' <summary>
@@ -56,8 +55,8 @@ Public Class NORLETECMsgBox
     Private Sub NORLETECMsgBox_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove, panelBorder.MouseMove, panelBottom.MouseMove _
                                     , lblTitle.MouseMove
         If drag Then
-            Me.Top = CInt(Windows.Forms.Cursor.Position.Y - mousey)
-            Me.Left = CInt(Windows.Forms.Cursor.Position.X - mousex)
+            Me.Top = Windows.Forms.Cursor.Position.Y - mousey
+            Me.Left = Windows.Forms.Cursor.Position.X - mousex
         End If
     End Sub
 
@@ -221,15 +220,14 @@ Public Class NORLETECMsgBox
                 Me.CancelButton = Button2
         End Select
 
-        ' Hide in a click handler ends this modal call. The result must be read before Close.
+        ' Hide in a click handler ends this modal call.
         Me.ShowDialog()
 
-        ' If no button ran, this still holds its earlier value, which is 0 on a fresh
+        ' If no button ran, ButtonResponse still holds its earlier value, which is 0 on a fresh
         ' instance.
-        Dim thereturn As Integer = ButtonResponse
         Me.Close()
 
-        Return thereturn
+        Return ButtonResponse
 
     End Function
 
