@@ -53,28 +53,28 @@ Public Class Resizer
             ' This is an exact type match, so subclasses of DataGridView take the Else branch
             ' instead.
             If TheControlType = GetType(DataGridView) Then
-                Dim DataGridView As DataGridView = ctrl.Controls(i)
-                For j As Integer = 0 To DataGridView.Columns.Count - 1
+                Dim TheGrid As DataGridView = ctrl.Controls(i)
+                For j As Integer = 0 To TheGrid.Columns.Count - 1
                     ' Each column is set to 30% of the grid width, whatever the column count. A
                     ' 500 px grid gives 150 px columns.
-                    DataGridView.Columns(j).Width = DataGridView.Width * 0.3
+                    TheGrid.Columns(j).Width = TheGrid.Width * 0.3
                     ' The cell font follows what the column shows. Mono's column InheritedStyle leaves
                     ' out the grid's default font, which a column with no font of its own shows.
-                    DataGridView.Columns(j).DefaultCellStyle.Font = New Font(If(DataGridView.Columns(j).InheritedStyle.Font, DataGridView.DefaultCellStyle.Font).Name, NewFontSize)
-                    If DataGridView.Columns(j).HeaderCell.Style.Font Is Nothing Then
+                    TheGrid.Columns(j).DefaultCellStyle.Font = New Font(If(TheGrid.Columns(j).InheritedStyle.Font, TheGrid.DefaultCellStyle.Font).Name, NewFontSize)
+                    If TheGrid.Columns(j).HeaderCell.Style.Font Is Nothing Then
                         ' A header with no font of its own gets a fixed 8 pt font that is not
                         ' scaled.
-                        DataGridView.Columns(j).HeaderCell.Style.Font = New Font("Tahoma", 8)
+                        TheGrid.Columns(j).HeaderCell.Style.Font = New Font("Tahoma", 8)
                     Else
-                        DataGridView.Columns(j).HeaderCell.Style.Font = New Font(DataGridView.Columns(j).HeaderCell.Style.Font.Name, NewFontSize)
+                        TheGrid.Columns(j).HeaderCell.Style.Font = New Font(TheGrid.Columns(j).HeaderCell.Style.Font.Name, NewFontSize)
                     End If
                 Next
-                For j As Integer = 0 To DataGridView.Rows.Count - 1
+                For j As Integer = 0 To TheGrid.Rows.Count - 1
                     ' Each row is set to 5% of the grid height. A 400 px grid gives 20 px rows.
-                    DataGridView.Rows(j).Height = DataGridView.Height * 0.05
+                    TheGrid.Rows(j).Height = TheGrid.Height * 0.05
                 Next
             Else
-                ctrl.Controls(i).Font = New Font(ctrl.Controls(i).Font.Name.ToString, NewFontSize, ctrl.Controls(i).Font.Style)
+                ctrl.Controls(i).Font = New Font(ctrl.Controls(i).Font.Name, NewFontSize, ctrl.Controls(i).Font.Style)
             End If
             If ctrl.Controls(i).Controls.Count > 0 Then ResizeControls(ctrl.Controls(i))
         Next
