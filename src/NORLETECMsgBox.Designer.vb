@@ -152,7 +152,6 @@ Partial Class NORLETECMsgBox
     Friend WithEvents pbIcon As PictureBox
     Friend WithEvents pbCompany As PictureBox
     Friend WithEvents pbCopy As PictureBox
-    Friend WithEvents ToolTip1 As ToolTip
     Friend WithEvents ToolTip2 As ToolTip
     Friend WithEvents panelBorder As Panel
 End Class
